@@ -13,11 +13,10 @@ Public Class Form1
         ' executable.
         curdir = My.Application.Info.DirectoryPath
 
-        ' These two load from a fixed absolute path, not from curdir.
-        Me.Icon = New Icon("E:\Homepage\test\back3.ico")
+        Me.Icon = New Icon(curdir & "/back3.ico")
         Me.Text = "Hallo"
         Me.BackColor = Color.Azure
-        Me.BackgroundImage = Image.FromFile("E:\Homepage\test\back3.jpg")
+        Me.BackgroundImage = Image.FromFile(curdir & "/back3.jpg")
         Me.Refresh()
 
     End Sub
@@ -106,19 +105,19 @@ Public Class Form1
         ' Form2 resets wahl3 to 0 when it loads at step 3, so the cycle restarts only then.
         Select Case wahl3
             Case 1
-                Me.Icon = New Icon(curdir & "\back3.ico")
+                Me.Icon = New Icon(curdir & "/back3.ico")
                 Me.BackColor = Color.Azure
-                Me.BackgroundImage = Image.FromFile(curdir & "\banner1.jpg")
+                Me.BackgroundImage = Image.FromFile(curdir & "/banner1.jpg")
                 Me.Text = "Banner1.jpg"
             Case 2
-                Me.Icon = New Icon(curdir & "\syvizo2.ico")
+                Me.Icon = New Icon(curdir & "/syvizo2.ico")
                 Me.BackColor = Color.Azure
-                Me.BackgroundImage = Image.FromFile(curdir & "\syvizo2.png")
+                Me.BackgroundImage = Image.FromFile(curdir & "/syvizo2.png")
                 Me.Text = "syvizo2.png"
             Case 3
-                Me.Icon = New Icon(curdir & "\twitter.ico")
+                Me.Icon = New Icon(curdir & "/twitter.ico")
                 Me.BackColor = Color.Azure
-                Me.BackgroundImage = Image.FromFile(curdir & "\twitter.png")
+                Me.BackgroundImage = Image.FromFile(curdir & "/twitter.png")
                 Me.Text = "twitter.png"
         End Select
         Me.Refresh()

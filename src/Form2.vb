@@ -7,14 +7,14 @@ Public Class Form2
 
         ' Mid positions are 1-based. A slice past the end of the text is shortened or empty, not
         ' an error.
-        RichTextBox2.Text = System.IO.File.ReadAllText(curdir & "\form.rtf", System.Text.Encoding.UTF8)
+        RichTextBox2.Text = System.IO.File.ReadAllText(curdir & "/form.rtf", System.Text.Encoding.UTF8)
 
         ' The blocks below run in order, so a later counter inside its matched range overwrites
         ' the text set by earlier ones.
         Select Case wahl
             Case 0
                 Me.Location = New Point(270, 0)
-                RichTextBox1.Text = System.IO.File.ReadAllText(curdir & "\form.rtf", System.Text.Encoding.UTF8)
+                RichTextBox1.Text = System.IO.File.ReadAllText(curdir & "/form.rtf", System.Text.Encoding.UTF8)
             Case 1 To 7
                 Me.Location = New Point(270, 0)
                 ' Takes characters 1–461, 600–1868 and 4094–4593.
@@ -46,6 +46,6 @@ Public Class Form2
 
     Private Sub richTextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.LostFocus
         ' Closing lets the next Show create a fresh form and run Load again.
-        Me.Close()
+        If Not Disposing Then Me.Close()
     End Sub
 End Class
