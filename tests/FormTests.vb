@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Drives Form1 as the program shows it. Module1's counters are shared, so each test starts
-''' from a known state; xunit runs the tests of one class one at a time and
-''' close what they opened.
+''' from a known state, and each closes what it opened; xunit runs the tests of one class one at
+''' a time.
 ''' </summary>
 Public Class FormTests
     Implements IDisposable
