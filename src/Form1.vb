@@ -102,6 +102,8 @@ Public Class Form1
         wahl3 = wahl3 + 1
 
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        Dim altesIcon As Icon = Me.Icon
+        Dim altesBild As Image = Me.BackgroundImage
         ' Form2 resets wahl3 to 0 when it loads at step 3, so the cycle restarts only then.
         Select Case wahl3
             Case 1
@@ -120,13 +122,18 @@ Public Class Form1
                 Me.BackgroundImage = Image.FromFile(curdir & "/twitter.png")
                 Me.Text = "twitter.png"
         End Select
+        ' The replaced icon and image are released, so their files are no longer locked.
+        If Me.BackgroundImage IsNot altesBild Then
+            altesIcon.Dispose()
+            altesBild.Dispose()
+        End If
         Me.Refresh()
     End Sub
 
     Private Sub form1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
-        ' Breaks into the debugger every time this window loses focus, for example when Form2
-        ' opens.
-        Stop
+        ' Breaks into an attached debugger every time this window loses focus, for example when
+        ' Form2 opens.
+        If System.Diagnostics.Debugger.IsAttached Then Stop
     End Sub
 
     ''' <summary>

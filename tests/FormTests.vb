@@ -118,6 +118,7 @@ Public Class FormTests
         ganz.Close()
 
         Klick(f, "Button2")
+        f.Focus()
         Dim form2 = Code(f)
         Assert.Equal("Code", form2.Text)
         Assert.Equal(New Point(270, 0), form2.Location)
